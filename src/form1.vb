@@ -624,11 +624,16 @@ Public Class form1
 
     Private Sub MenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            Dim FieldsDataType As New frmFieldsType
+            Dim FieldsDataType As New frmDatSetFieldsType
             FieldsDataType.Show()
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
         End Try
+    End Sub
+
+    Private Sub MenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
+        Dim cmRegionalApp As New frmRegional
+        cmRegionalApp.Show()
     End Sub
 
     Private Sub MenuItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem11.Click

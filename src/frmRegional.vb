@@ -301,10 +301,9 @@ Partial Public Class frmRegional
     End Sub
 
     ''' <summary>
-    ''' Keeps the decimal label in step while the user edits; it declares no Handles clause, so it
-    ''' runs only when attached with AddHandler.
+    ''' Keeps the decimal label in step while the user edits.
     ''' </summary>
-    Private Sub txtDecimal_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtDecimal_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDecimal.Leave
         If txtDecimal.Text = "." Then
             lbldot.Text = "dot"
         Else
@@ -316,7 +315,7 @@ Partial Public Class frmRegional
     ''' <summary>
     ''' A value outside the four accepted separators leaves the label showing its previous name.
     ''' </summary>
-    Private Sub txtDate_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtDate_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDate.Leave
         Select Case Me.txtDate.Text
             Case "/"
                 Me.lblSlash.Text = "slash"

@@ -105,7 +105,7 @@ Friend Class frmStart
 		End Try
 
 	End Sub
-	Private Sub cmdProcess_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub cmdProcess_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdProcess.Leave
 		ExcelExist = False
 	End Sub
 	Private Sub cmdSettings_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
@@ -130,7 +130,7 @@ Friend Class frmStart
 		End Try
 
 	End Sub
-	Private Sub cmdXMLandXSLT_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub cmdXMLandXSLT_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdXMLandXSLT.Leave
 		Try
 			XSLTExist = False
 			XMLBrowser = False
@@ -138,7 +138,7 @@ Friend Class frmStart
 		End Try
 
 	End Sub
-	Private Sub cmdXMLOutput_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub cmdXMLOutput_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdXMLOutput.Leave
 		XMLBrowser = False
 	End Sub
 	Private Sub frmStart_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
@@ -277,7 +277,7 @@ Friend Class frmStart
 	End Sub    'mexitProgram_Click
 	Private Sub register_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		Try
-			Dim rRegistrationApp As New frmRegister
+			Dim rRegistrationApp As New form1
 			rRegistrationApp.Show()
 		Catch ex As Exception
 			MessageBox.Show(ex.ToString)
@@ -1015,7 +1015,7 @@ Friend Class frmStart
 		End Try
 		fWaitEx.Hide()
 	End Sub
-	Private Sub cmdProcess_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmdProcess_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdProcess.Enter
 		Try
 			Kill(RootDirectory & "\InputFiles\CSV*.csv")
 		Catch ex As Exception
@@ -1275,7 +1275,7 @@ Friend Class frmStart
 			MessageBox.Show(ex.ToString)
 		End Try
 	End Sub
-	Private Sub cmdHTML_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub cmdHTML_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdHTML.Leave
 		HTMLBrowser = False
 	End Sub
 	Private Sub cmdXMLOutput_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdXMLOutput.Click
