@@ -47,13 +47,3 @@ Friend Class frmSettings
 		End Get
 	End Property
 End Class
-Friend Class frmBrowser
-	Inherits System.Windows.Forms.Form
-	Private Shared m_DefInstance As frmBrowser
-	Public Shared ReadOnly Property DefInstance() As frmBrowser
-		Get
-			If m_DefInstance Is Nothing OrElse m_DefInstance.IsDisposed Then m_DefInstance = New frmBrowser
-			DefInstance = m_DefInstance
-		End Get
-	End Property
-End Class

@@ -1,7 +1,12 @@
 Option Strict Off
 Option Explicit On
+Imports System.Collections.Generic
+Imports System.Data
 Imports System.IO
-Imports System.Windows.Forms
+Imports System.Security
+Imports System.Text
+Imports System.Xml
+Imports System.Xml.Xsl
 Module modMain
 	Public Structure SelSt
 		Dim SelType As String
@@ -55,33 +60,266 @@ Module modMain
 		Encript = result
 	End Function
 
-	Public Sub ReadUnix(ByVal file As String)
+	' Rewrites LF line ends as CR LF.
+	Public Sub ReadUnix(ByVal file_path As String)
+		File.WriteAllText(file_path, Replace(File.ReadAllText(file_path, Encoding.Default), vbLf, vbCrLf), Encoding.Default)
 	End Sub
-	Public Sub ExtendFile(ByVal file As String)
+	' Pads every line with spaces to the longest line's length.
+	Public Sub ExtendFile(ByVal file_path As String)
+		Dim lines() As String = File.ReadAllLines(file_path, Encoding.Default)
+		Dim longest As Integer = 0
+		For Each line As String In lines
+			longest = Math.Max(longest, Len(line))
+		Next
+		For i As Integer = 0 To UBound(lines)
+			lines(i) = lines(i).PadRight(longest)
+		Next
+		File.WriteAllText(file_path, String.Join(vbCrLf, lines) & vbCrLf, Encoding.Default)
 	End Sub
+	' Fills ListOfValues(1..n) with the values of the named list in XML_ListOfValues.
 	Public Sub CreateListOfValues(ByVal list_name As String)
+		ReDim ListOfValues(0)
+		Try
+			Dim lists As New DataSet
+			lists.ReadXml(XML_ListOfValues)
+			For Each row As DataRow In lists.Tables(0).Rows
+				If Trim(row("ListName")) = Trim(list_name) Then
+					ReDim Preserve ListOfValues(UBound(ListOfValues) + 1)
+					ListOfValues(UBound(ListOfValues)) = row("ListValue")
+				End If
+			Next
+		Catch ex As Exception
+		End Try
 	End Sub
+	' Writes the chosen report's settings (ST) to FS_Settings_XML.
 	Public Sub Settings_XML()
+		Dim settings As New DataSet("Settings")
+		Dim table As DataTable = settings.Tables.Add("Setting")
+		For Each column_name As String In New String() {"SelType", "SelText", "SelRow", "SelCol", "SelLen", "NbrChar", "selLabel", "ListName", "selRef", "RefRows", "OrdNbr"}
+			table.Columns.Add(column_name)
+		Next
+		For i As Integer = 1 To UBound(ST)
+			With ST(i)
+				table.Rows.Add(.SelType, .SelText, .SelRow, .SelCol, .SelLen, .NbrChar, .selLabel, .ListName, .selRef, .RefRows, .OrdNbr)
+			End With
+		Next
+		settings.WriteXml(FS_Settings_XML)
 	End Sub
+
+	' The chosen report's name: its Title's label, or the delimited file's.
+	Private Function ReportName() As String
+		If DelimFile Then Return Trim(STV(1).selLabel)
+		Return Trim(ST(1).selLabel)
+	End Function
+	Private Function OutputPath(ByVal extension As String) As String
+		Return RootDirectory & "\XMLOutput\" & ReportName() & "." & extension
+	End Function
+	' Appends a dated line naming the written file to the activity log, when Options asks for it.
+	Private Sub WriteLog(ByVal written As String)
+		If GetSetting("Dorvitia Stream", "Startup", "GenerateLog", "") = "yes" Then
+			File.AppendAllText(LogFilePath, Format(Now, "yyyy-MM-dd HH:mm:ss") & "  " & written & vbCrLf)
+		End If
+	End Sub
+
+	' The rows of filex under the chosen report's settings: a column for each field record (ST) in
+	' block order, or for each name in the first line of a delimited file (STV(1)).
+	Public Function ReportTable() As DataTable
+		Dim table As New DataTable("Report_Row")
+		Dim lines() As String = File.ReadAllLines(filex, Encoding.Default)
+		For i As Integer = 0 To UBound(lines)
+			If Right(lines(i), 1) = Chr(12) Then lines(i) = Mid(lines(i), 1, Len(lines(i)) - 1)
+			If Left(lines(i), 1) = Chr(12) Then lines(i) = Mid(lines(i), 2)
+		Next
+		If DelimFile Then
+			For Each column_name As String In Split(lines(0), STV(1).ListName)
+				table.Columns.Add(Trim(column_name))
+			Next
+			For i As Integer = 1 To UBound(lines)
+				If Trim(lines(i)) <> "" Then
+					Dim cells() As String = Split(lines(i), STV(1).ListName)
+					ReDim Preserve cells(table.Columns.Count - 1)
+					table.Rows.Add(Array.ConvertAll(cells, Function(cell) Trim(cell)))
+				End If
+			Next
+			Return table
+		End If
+
+		Dim DecimalSep As String = GetSetting("Dorvitia Stream", "Startup", "DecimalSep", ".")
+		Dim DateSep As String = GetSetting("Dorvitia Stream", "Startup", "DateSep", "/")
+		Dim fields As New List(Of SelSt)
+		Dim pivots As New List(Of SelSt)
+		Dim pivot_lists As New List(Of List(Of String))
+		For i As Integer = 2 To UBound(ST)
+			Dim record As SelSt = ST(i)
+			Select Case record.SelType
+				Case "Header", "Detail", "Footer"
+					fields.Add(record)
+					table.Columns.Add(Trim(record.selLabel))
+				Case "HeaderPivot", "DetailPivot", "FooterPivot"
+					ReDim ListOfValues(0)
+					If record.SelType = "DetailPivot" Then
+						If record.SelText = "." Then record.SelText = DecimalSep
+						If record.SelText = "/" Then record.SelText = DateSep
+						If record.ListName <> "" Then CreateListOfValues(record.ListName)
+					End If
+					pivots.Add(record)
+					pivot_lists.Add(New List(Of String)(ListOfValues))
+					pivot_lists(pivot_lists.Count - 1).RemoveAt(0)
+			End Select
+		Next
+
+		Dim values(fields.Count - 1) As String
+		Dim footer_from As Integer = 0
+		For n As Integer = 0 To UBound(lines)
+			For p As Integer = 0 To pivots.Count - 1
+				Dim found As String = Mid(lines(n), pivots(p).SelCol, pivots(p).SelLen)
+				If found <> pivots(p).SelText And Not pivot_lists(p).Contains(found) Then Continue For
+				Dim section As String = Replace(pivots(p).SelType, "Pivot", "")
+				For f As Integer = 0 To fields.Count - 1
+					If fields(f).SelType = section Then
+						Dim at As Integer = n + fields(f).RefRows
+						values(f) = If(at <= UBound(lines), Trim(Mid(lines(at), fields(f).SelCol, fields(f).SelLen)), "")
+					End If
+				Next
+				If section = "Detail" Then
+					Dim row As DataRow = table.NewRow()
+					For f As Integer = 0 To fields.Count - 1
+						row(f) = If(fields(f).SelType = "Footer", "", values(f))
+					Next
+					table.Rows.Add(row)
+				ElseIf section = "Footer" Then
+					For r As Integer = footer_from To table.Rows.Count - 1
+						For f As Integer = 0 To fields.Count - 1
+							If fields(f).SelType = "Footer" Then table.Rows(r)(f) = values(f)
+						Next
+					Next
+					footer_from = table.Rows.Count
+				End If
+			Next
+		Next
+		Return table
+	End Function
+
+	' CSV: a line of column names, then a line a row.
 	Public Sub Create_Excel()
+		Dim table As DataTable = ReportTable()
+		CsvFile = ReportName() & ".csv"
+		ExcelFileOutput = OutputPath("csv")
+		Dim apostrophe As Boolean = GetSetting("Dorvitia Stream", "Startup", "LeadingZeroes", "") = "yes"
+		Using writer As New StreamWriter(ExcelFileOutput, False, Encoding.Default)
+			Dim cells As New List(Of String)
+			For Each column As DataColumn In table.Columns
+				cells.Add(CsvCell(column.ColumnName))
+			Next
+			writer.Write(String.Join(",", cells) & vbCrLf)
+			For Each row As DataRow In table.Rows
+				cells.Clear()
+				For Each value As String In row.ItemArray
+					If apostrophe And Left(value, 1) = "0" Then value = "'" & value
+					cells.Add(CsvCell(value))
+				Next
+				writer.Write(String.Join(",", cells) & vbCrLf)
+			Next
+		End Using
+		WriteLog(ExcelFileOutput)
 	End Sub
+	Private Function CsvCell(ByVal value As String) As String
+		If value.IndexOfAny(New Char() {","c, """"c, vbCr, vbLf}) < 0 Then Return value
+		Return """" & Replace(value, """", """""") & """"
+	End Function
 	Public Sub CreateCSV()
+		Create_Excel()
 	End Sub
+
+	' XML: a DataSet named after the report with its Report_Row table.
 	Public Sub CreateXML()
+		Dim report As New DataSet(ReportName())
+		report.Tables.Add(ReportTable())
+		XMLFileOutput = OutputPath("xml")
+		Using writer As New XmlTextWriter(XMLFileOutput, Encoding.UTF8)
+			writer.Formatting = Formatting.Indented
+			writer.WriteStartDocument()
+			If GetSetting("Dorvitia Stream", "Startup", "CreateDTD", "") = "yes" Then
+				writer.WriteDocType(XmlConvert.EncodeLocalName(report.DataSetName), Nothing, ReportName() & ".dtd", Nothing)
+			End If
+			If XSLTExist Then
+				writer.WriteProcessingInstruction("xml-stylesheet", "type=""text/xsl"" href=""" & ReportName() & ".xsl""")
+			End If
+			report.WriteXml(writer)
+		End Using
+		WriteLog(XMLFileOutput)
 	End Sub
 	Public Sub CreateCSV_XML()
+		CreateXML()
 	End Sub
+
+	' The element names of the report's XML: its root, then a name a column.
+	Private Function XmlNames() As List(Of String)
+		Dim names As New List(Of String) From {XmlConvert.EncodeLocalName(ReportName())}
+		For Each column As DataColumn In ReportTable().Columns
+			names.Add(XmlConvert.EncodeLocalName(column.ColumnName))
+		Next
+		Return names
+	End Function
 	Public Sub Create_DTD()
+		Dim names As List(Of String) = XmlNames()
+		Dim dtd As New StringBuilder
+		dtd.AppendLine("<!ELEMENT " & names(0) & " (Report_Row*)>")
+		dtd.AppendLine("<!ELEMENT Report_Row (" & String.Join("?, ", names.GetRange(1, names.Count - 1)) & If(names.Count > 1, "?", "") & ")>")
+		For Each name As String In names.GetRange(1, names.Count - 1)
+			dtd.AppendLine("<!ELEMENT " & name & " (#PCDATA)>")
+		Next
+		File.WriteAllText(OutputPath("dtd"), dtd.ToString())
+		WriteLog(OutputPath("dtd"))
 	End Sub
 	Public Sub CreateCSV_DTD()
+		Create_DTD()
 	End Sub
+
+	' XSL that shows the Report_Row rows as an HTML table.
 	Public Sub StyleTemplate()
+		Dim names As List(Of String) = XmlNames()
+		Dim title As String = SecurityElement.Escape(ReportName())
+		Dim xsl As New StringBuilder
+		xsl.AppendLine("<?xml version=""1.0""?>")
+		xsl.AppendLine("<xsl:stylesheet version=""1.0"" xmlns:xsl=""http://www.w3.org/1999/XSL/Transform"">")
+		xsl.AppendLine("<xsl:template match=""/"">")
+		xsl.AppendLine("<html><head><title>" & title & "</title></head><body><h2>" & title & "</h2>")
+		xsl.Append("<table border=""1""><tr>")
+		For Each name As String In names.GetRange(1, names.Count - 1)
+			xsl.Append("<th>" & SecurityElement.Escape(XmlConvert.DecodeName(name)) & "</th>")
+		Next
+		xsl.AppendLine("</tr>")
+		xsl.Append("<xsl:for-each select=""*/Report_Row""><tr>")
+		For Each name As String In names.GetRange(1, names.Count - 1)
+			xsl.Append("<td><xsl:value-of select=""" & name & """/></td>")
+		Next
+		xsl.AppendLine("</tr></xsl:for-each>")
+		xsl.AppendLine("</table></body></html>")
+		xsl.AppendLine("</xsl:template>")
+		xsl.AppendLine("</xsl:stylesheet>")
+		File.WriteAllText(OutputPath("xsl"), xsl.ToString())
+		WriteLog(OutputPath("xsl"))
 	End Sub
 	Public Sub Style_Template_CSV()
+		StyleTemplate()
 	End Sub
+
+	' HTML: the report's XML run through its XSL.
 	Public Sub CreateHTML()
+		StyleTemplate()
+		Dim transform As New XslCompiledTransform
+		transform.Load(OutputPath("xsl"))
+		HTMLFileOutput = OutputPath("html")
+		Using reader As XmlReader = XmlReader.Create(XMLFileOutput, New XmlReaderSettings With {.DtdProcessing = DtdProcessing.Ignore})
+			Using writer As New StreamWriter(HTMLFileOutput)
+				transform.Transform(reader, Nothing, writer)
+			End Using
+		End Using
+		WriteLog(HTMLFileOutput)
 	End Sub
 	Public Sub CreateCSV_HTML()
+		CreateHTML()
 	End Sub
 	Public Sub Create_DataSet()
 	End Sub
