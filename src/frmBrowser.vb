@@ -35,6 +35,7 @@ Friend Class frmBrowser
 		Try
 			Me.Text = shown
 			txtOutput.Text = File.ReadAllText(shown)
+			txtOutput.Select(0, 0)
 		Catch ex As Exception
 			txtOutput.Text = ex.Message
 		End Try

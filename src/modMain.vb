@@ -106,6 +106,53 @@ Module modMain
 		settings.WriteXml(FS_Settings_XML)
 	End Sub
 
+	' Every record of the settings file, in file order, with SelRow, SelCol and SelLen as read.
+	Public Function ReadSettingsFile() As List(Of SelSt)
+		Dim records As New List(Of SelSt)
+		Dim record As SelSt
+		If Not File.Exists(FileSettings) Then Return records
+		FileOpen(15, FileSettings, OpenMode.Input)
+		Do While Not EOF(15)
+			Input(15, record.SelType)
+			Input(15, record.SelText)
+			Input(15, record.SelRow)
+			Input(15, record.SelCol)
+			Input(15, record.SelLen)
+			Input(15, record.NbrChar)
+			Input(15, record.selLabel)
+			Input(15, record.ListName)
+			Input(15, record.selRef)
+			Input(15, record.RefRows)
+			Input(15, record.OrdNbr)
+			record.SelRow = Int(record.SelRow / 3)
+			record.SelCol = Int(record.SelCol / 7)
+			record.SelLen = Int(record.SelLen / 11)
+			records.Add(record)
+		Loop
+		FileClose(15)
+		Return records
+	End Function
+	' Writes the records in the settings file's form, replacing the file or appended to it.
+	Public Sub WriteSettingsFile(ByVal records As IEnumerable(Of SelSt), ByVal mode As OpenMode)
+		FileOpen(15, FileSettings, mode)
+		For Each r As SelSt In records
+			WriteLine(15, r.SelType, r.SelText, r.SelRow * 3, r.SelCol * 7, r.SelLen * 11, r.NbrChar, r.selLabel, r.ListName, r.selRef, r.RefRows, r.OrdNbr)
+		Next
+		FileClose(15)
+	End Sub
+	' Removes the block that starts at the Title record of text###label (up to the next Title) and
+	' returns where it stood, or -1 where there is none.
+	Public Function DropBlock(ByVal records As List(Of SelSt), ByVal title_text As String, ByVal title_label As String) As Integer
+		Dim first As Integer = records.FindIndex(Function(r) r.SelType = "Title" And Trim(r.SelText) = Trim(title_text) And Trim(r.selLabel) = Trim(title_label))
+		If first < 0 Then Return -1
+		Dim last As Integer = first + 1
+		Do While last < records.Count AndAlso records(last).SelType <> "Title"
+			last += 1
+		Loop
+		records.RemoveRange(first, last - first)
+		Return first
+	End Function
+
 	' The chosen report's name: its Title's label, or the delimited file's.
 	Private Function ReportName() As String
 		If DelimFile Then Return Trim(STV(1).selLabel)
