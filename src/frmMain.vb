@@ -14,18 +14,35 @@ Friend Class frmMain
 		'This call is required by the Windows Form Designer.
 		InitializeComponent()
 	End Sub
-	' Mono merges a maximized child's menu into this window's menu bar once, when the child's window
-	' is made and before its Load gives it a menu; merge it again once the child is active.
-	Private Sub frmMain_MdiChildActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.MdiChildActivate
-		If ActiveMdiChild Is Nothing Then Exit Sub
+	' Mono copies a maximized child's menu into this window's menu bar when the child's window is
+	' made, before frmStart_Load fills it, and keeps that copy, Enabled states and all. Copy it
+	' again whenever the child's menu has changed.
+	Private merged_state As String
+	Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+		AddHandler Application.Idle, AddressOf MergeChildMenu
+	End Sub
+	Private Sub frmMain_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+		RemoveHandler Application.Idle, AddressOf MergeChildMenu
+	End Sub
+	Private Sub MergeChildMenu(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.MdiChildActivate
+		If ActiveMdiChild Is Nothing OrElse ActiveMdiChild.Menu Is Nothing Then Exit Sub
+		Dim state As String = ActiveMdiChild.GetHashCode() & MenuState(ActiveMdiChild.Menu)
+		If state = merged_state Then Exit Sub
 		Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
 		Dim child_manager As Object = GetType(Form).GetField("window_manager", flags).GetValue(ActiveMdiChild)
 		Dim merged_menu As FieldInfo = child_manager.GetType().GetField("maximized_menu", flags)
 		If merged_menu Is Nothing Then Exit Sub
+		merged_state = state
 		merged_menu.SetValue(child_manager, Nothing)
 		Me.Menu = Nothing
 		Me.Menu = MainMenu1
 	End Sub
+	Private Function MenuState(ByVal parent As Menu) As String
+		MenuState = ""
+		For Each item As MenuItem In parent.MenuItems
+			MenuState = MenuState & item.Text & item.Enabled & "(" & MenuState(item) & ")"
+		Next
+	End Function
 #Region "Upgrade Support "
 	Private Shared m_vb6FormDefInstance As frmMain
 	Private Shared m_InitializingDefInstance As Boolean
