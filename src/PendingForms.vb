@@ -1,12 +1,6 @@
 Option Strict Off
 Option Explicit On
 ' Forms that later work fills in; each is a bare window until then.
-Friend Class frmManagement
-	Inherits System.Windows.Forms.Form
-End Class
-Friend Class frmCleanFiles
-	Inherits System.Windows.Forms.Form
-End Class
 Friend Class frmWeb
 	Inherits System.Windows.Forms.Form
 End Class
@@ -23,14 +17,5 @@ Friend Class frmDatSetFieldsType
 	Inherits System.Windows.Forms.Form
 End Class
 Friend Class frmDbTableFldTypes
-	Inherits System.Windows.Forms.Form
-End Class
-Friend Class frmImport
-	Inherits System.Windows.Forms.Form
-End Class
-Friend Class frmListValues
-	Inherits System.Windows.Forms.Form
-End Class
-Friend Class frmAbout
 	Inherits System.Windows.Forms.Form
 End Class

@@ -71,15 +71,17 @@ Public Class ConversionTests
 	End Sub
 
 	<Fact>
-	Sub DetailPivot_MatchesTheValuesOfItsList()
-		Dim lists As New DataSet("ListOfValues")
-		lists.Tables.Add("List").Columns.AddRange({New DataColumn("ListName"), New DataColumn("ListValue")})
-		lists.Tables(0).Rows.Add("Parts", "Widget")
-		lists.Tables(0).Rows.Add("Parts", "Bolt  ")
-		lists.Tables(0).Rows.Add("Other", "Gadget")
-		FreshStart()
-		lists.WriteXml(XML_ListOfValues)
-		Dim start As frmStart = OpenSalesReport(Record("DetailPivot", "Nut", 4, 1, 6, "", "Parts"))
+	Sub DetailPivot_MatchesTheValuesOfTheListSavedInListOfValues()
+		Dim start As frmStart = FreshStart()
+		File.Delete(XML_ListOfValues)
+		MenuItemOf(start.Menu, "List of Values").PerformClick()
+		Dim lists As frmListValues = OpenedForm(Of frmListValues)()
+		Dim values As DataTable = lists.grdValues.DataSource
+		values.Rows.Add("Parts", "Widget")
+		values.Rows.Add("Parts", "Bolt  ")
+		values.Rows.Add("Other", "Gadget")
+		Answering(Sub() lists.cmdSave.PerformClick())
+		start = OpenSalesReport(Record("DetailPivot", "Nut", 4, 1, 6, "", "Parts"))
 		start.cmdXMLOutput.PerformClick()
 		Dim rows = ReadRows(RootDirectory & "\XMLOutput\Sales.xml").Rows.Cast(Of DataRow)()
 		Assert.Equal({"Widget", "Bolt"}, rows.Select(Function(r) CStr(r("Item"))).ToArray())
