@@ -13,9 +13,6 @@ End Class
 Friend Class frmAppendTable
 	Inherits System.Windows.Forms.Form
 End Class
-Friend Class frmDatSetFieldsType
-	Inherits System.Windows.Forms.Form
-End Class
 Friend Class frmDbTableFldTypes
 	Inherits System.Windows.Forms.Form
 End Class

@@ -1,5 +1,7 @@
 Option Strict Off
 Option Explicit On
+Imports CrystalDecisions.CrystalReports.Engine
+Imports CrystalDecisions.Shared
 Imports System.Collections.Generic
 Imports System.Data
 Imports System.IO
@@ -30,6 +32,7 @@ Module modMain
 	Public Prog_folder As Object
 	Public NewSettingsVal, ExcelExist, XSLTExist, XMLBrowser, HTMLBrowser, CSV_XMLBrowser As Boolean
 	Public CSV_HTMLBrowser, DelimFile, Certif_val, OpenCrystalOutput As Boolean
+	Public CrystalData As DataSet
 
 	Public Sub Main()
 		SetPaths()
@@ -368,8 +371,54 @@ Module modMain
 	Public Sub CreateCSV_HTML()
 		CreateHTML()
 	End Sub
+	' The types chosen in Change Dataset Fields Types: a row (Report, Field, FieldType) a field.
+	Public Function FieldsTypesPath() As String
+		Return RootDirectory & "\SetFiles\DataSetFieldsTypes.xml"
+	End Function
+	' Reads the report's XML into the DataSet for Crystal Reports, each column of the type saved
+	' for it (String where none is).
 	Public Sub Create_DataSet()
+		Dim raw As New DataSet
+		raw.ReadXml(XMLFileOutput)
+		Dim types As New DataSet
+		If File.Exists(FieldsTypesPath()) Then types.ReadXml(FieldsTypesPath())
+		CrystalData = raw.Clone()
+		For Each column As DataColumn In CrystalData.Tables("Report_Row").Columns
+			If types.Tables.Count > 0 Then
+				For Each saved As DataRow In types.Tables(0).Select("Report = '" & Replace(ReportName(), "'", "''") & "' AND Field = '" & Replace(column.ColumnName, "'", "''") & "'")
+					column.DataType = Type.GetType("System." & saved("FieldType"))
+				Next
+			End If
+		Next
+		For Each row As DataRow In raw.Tables("Report_Row").Rows
+			Dim typed As DataRow = CrystalData.Tables("Report_Row").NewRow()
+			For Each column As DataColumn In raw.Tables("Report_Row").Columns
+				If Not IsDBNull(row(column)) AndAlso row(column) <> "" Then typed(column.ColumnName) = row(column)
+			Next
+			CrystalData.Tables("Report_Row").Rows.Add(typed)
+		Next
 	End Sub
+	' Exports CrystalData through <Crystal Reports Folder>\<report name>.rpt as "PDF", "ExcelCr" or "WordCr".
 	Public Sub Create_Crystal(ByVal kind As String)
+		OpenCrystalOutput = False
+		Dim report As New ReportDocument
+		report.Load(GetSetting("Dorvitia Stream", "Startup", "Crystal_Reports_Path", "") & "\" & ReportName() & ".rpt")
+		report.SetDataSource(CrystalData)
+		Select Case kind
+			Case "PDF"
+				PDFFileOutput = OutputPath("pdf")
+				report.ExportToDisk(ExportFormatType.PortableDocFormat, PDFFileOutput)
+				WriteLog(PDFFileOutput)
+			Case "ExcelCr"
+				ExcelCrFileOutput = OutputPath("xls")
+				report.ExportToDisk(ExportFormatType.Excel, ExcelCrFileOutput)
+				WriteLog(ExcelCrFileOutput)
+			Case "WordCr"
+				WordFileOutput = OutputPath("doc")
+				report.ExportToDisk(ExportFormatType.WordForWindows, WordFileOutput)
+				WriteLog(WordFileOutput)
+		End Select
+		report.Close()
+		OpenCrystalOutput = True
 	End Sub
 End Module

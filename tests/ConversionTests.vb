@@ -4,16 +4,6 @@ Imports System.Linq
 Imports System.Text.RegularExpressions
 
 Public Class ConversionTests
-	Private Function OpenSalesReport(Optional ByVal detail_pivot As SelSt? = Nothing) As frmStart
-		Dim start As frmStart = FreshStart()
-		WriteSettings(SalesSettings(detail_pivot))
-		For Each old_output As String In Directory.GetFiles(RootDirectory & "\XMLOutput")
-			File.Delete(old_output)
-		Next
-		SelectReport(start, WriteReport())
-		Return start
-	End Function
-
 	<Fact>
 	Sub CsvExcel_WritesARowADetailLineWithItsHeader()
 		Dim start As frmStart = OpenSalesReport()

@@ -84,6 +84,17 @@ Module Reports
 		timer.Dispose()
 	End Sub
 
+	' The sales report opened with its settings, the output folder emptied first.
+	Function OpenSalesReport(Optional ByVal detail_pivot As SelSt? = Nothing) As frmStart
+		Dim start As frmStart = FreshStart()
+		WriteSettings(SalesSettings(detail_pivot))
+		For Each old_output As String In Directory.GetFiles(RootDirectory & "\XMLOutput")
+			File.Delete(old_output)
+		Next
+		SelectReport(start, WriteReport())
+		Return start
+	End Function
+
 	Function ReadRows(ByVal xml_path As String) As DataTable
 		Dim report As New DataSet
 		report.ReadXml(xml_path)
