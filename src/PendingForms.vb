@@ -4,15 +4,6 @@ Option Explicit On
 Friend Class frmWeb
 	Inherits System.Windows.Forms.Form
 End Class
-Friend Class frmDbConnection
-	Inherits System.Windows.Forms.Form
-End Class
 Friend Class frmBatch
-	Inherits System.Windows.Forms.Form
-End Class
-Friend Class frmAppendTable
-	Inherits System.Windows.Forms.Form
-End Class
-Friend Class frmDbTableFldTypes
 	Inherits System.Windows.Forms.Form
 End Class

@@ -4,9 +4,11 @@ Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
 Imports System.Collections.Generic
 Imports System.Data
+Imports System.Data.Odbc
 Imports System.IO
 Imports System.Security
 Imports System.Text
+Imports System.Text.RegularExpressions
 Imports System.Xml
 Imports System.Xml.Xsl
 Module modMain
@@ -371,6 +373,20 @@ Module modMain
 	Public Sub CreateCSV_HTML()
 		CreateHTML()
 	End Sub
+	' The connection saved in Database Connection.
+	Public Function OpenDatabase() As OdbcConnection
+		OpenDatabase = New OdbcConnection(GetSetting("Dorvitia Stream", "Startup", "DbConnection", ""))
+		OpenDatabase.Open()
+	End Function
+	' A table or column name quoted for SQL.
+	Public Function SqlName(ByVal name As String) As String
+		Return """" & Replace(Trim(name), """", """""") & """"
+	End Function
+	' A column type such as VARCHAR(10), NUMERIC(10,2), DATE or DOUBLE PRECISION.
+	Public Function SqlTypeOk(ByVal sql_type As String) As Boolean
+		Return Regex.IsMatch(sql_type, "^\s*[A-Za-z][A-Za-z ]*(\(\s*\d+\s*(,\s*\d+\s*)?\))?\s*$")
+	End Function
+
 	' The types chosen in Change Dataset Fields Types: a row (Report, Field, FieldType) a field.
 	Public Function FieldsTypesPath() As String
 		Return RootDirectory & "\SetFiles\DataSetFieldsTypes.xml"
