@@ -16,18 +16,14 @@ Friend Class frmAppendTable
 		fields.Columns.Add("Field").ReadOnly = True
 		fields.Columns.Add("SqlType")
 		grdFields.DataSource = fields
-		For Each record As SelSt In ReadSettingsFile()
-			If record.SelType = "Title" Then cmbReports.Items.Add(Trim(record.selLabel))
-		Next
+		cmbReports.Items.AddRange(ReportLabels().ToArray())
 	End Sub
 	' The chosen report's fields, each VARCHAR of its length.
 	Private Sub cmbReports_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbReports.SelectedIndexChanged
-		Dim in_report As Boolean = False
 		txtTable.Text = cmbReports.Text
 		fields.Rows.Clear()
-		For Each record As SelSt In ReadSettingsFile()
-			If record.SelType = "Title" Then in_report = Trim(record.selLabel) = cmbReports.Text
-			If in_report And (record.SelType = "Header" Or record.SelType = "Detail" Or record.SelType = "Footer") Then
+		For Each record As SelSt In ReportRecords(cmbReports.Text)
+			If (record.SelType = "Header" Or record.SelType = "Detail" Or record.SelType = "Footer") Then
 				fields.Rows.Add(Trim(record.selLabel), "VARCHAR(" & record.SelLen & ")")
 			End If
 		Next

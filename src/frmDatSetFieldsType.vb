@@ -19,20 +19,16 @@ Friend Class frmDatSetFieldsType
 			fields.Columns.Add("Field").ReadOnly = True
 			fields.Columns.Add("FieldType")
 			grdFields.DataSource = fields
-			For Each record As SelSt In ReadSettingsFile()
-				If record.SelType = "Title" Then cmbReports.Items.Add(Trim(record.selLabel))
-			Next
+			cmbReports.Items.AddRange(ReportLabels().ToArray())
 		Catch ex As Exception
 			MessageBox.Show(ex.ToString)
 		End Try
 	End Sub
 	' Lists the chosen report's fields with their saved types.
 	Private Sub cmbReports_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbReports.SelectedIndexChanged
-		Dim in_report As Boolean = False
 		fields.Rows.Clear()
-		For Each record As SelSt In ReadSettingsFile()
-			If record.SelType = "Title" Then in_report = Trim(record.selLabel) = cmbReports.Text
-			If in_report And (record.SelType = "Header" Or record.SelType = "Detail" Or record.SelType = "Footer") Then
+		For Each record As SelSt In ReportRecords(cmbReports.Text)
+			If (record.SelType = "Header" Or record.SelType = "Detail" Or record.SelType = "Footer") Then
 				Dim saved() As DataRow = types.Tables(0).Select("Report = '" & Replace(cmbReports.Text, "'", "''") & "' AND Field = '" & Replace(Trim(record.selLabel), "'", "''") & "'")
 				fields.Rows.Add(Trim(record.selLabel), If(saved.Length > 0, saved(0)("FieldType"), "String"))
 			End If

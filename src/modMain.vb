@@ -145,6 +145,23 @@ Module modMain
 		Next
 		FileClose(15)
 	End Sub
+	' The block of the report named label: its Title record, then the records up to the next Title.
+	Public Function ReportRecords(ByVal label As String) As List(Of SelSt)
+		Dim block As New List(Of SelSt)
+		Dim in_report As Boolean = False
+		For Each record As SelSt In ReadSettingsFile()
+			If record.SelType = "Title" Then in_report = Trim(record.selLabel) = Trim(label)
+			If in_report Then block.Add(record)
+		Next
+		Return block
+	End Function
+	' The labels of the reports of the settings file.
+	Public Function ReportLabels() As List(Of String)
+		ReportLabels = New List(Of String)
+		For Each record As SelSt In ReadSettingsFile()
+			If record.SelType = "Title" Then ReportLabels.Add(Trim(record.selLabel))
+		Next
+	End Function
 	' Removes the block that starts at the Title record of text###label (up to the next Title) and
 	' returns where it stood, or -1 where there is none.
 	Public Function DropBlock(ByVal records As List(Of SelSt), ByVal title_text As String, ByVal title_label As String) As Integer
@@ -253,10 +270,11 @@ Module modMain
 	End Function
 
 	' CSV: a line of column names, then a line a row.
-	Public Sub Create_Excel()
+	Public Sub Create_Excel(Optional ByVal output_name As String = "")
 		Dim table As DataTable = ReportTable()
-		CsvFile = ReportName() & ".csv"
-		ExcelFileOutput = OutputPath("csv")
+		If output_name = "" Then output_name = ReportName()
+		CsvFile = output_name & ".csv"
+		ExcelFileOutput = RootDirectory & "\XMLOutput\" & CsvFile
 		Dim apostrophe As Boolean = GetSetting("Dorvitia Stream", "Startup", "LeadingZeroes", "") = "yes"
 		Using writer As New StreamWriter(ExcelFileOutput, False, Encoding.Default)
 			Dim cells As New List(Of String)
