@@ -19,6 +19,12 @@ Module Harness
 		Return frmStart.DefInstance
 	End Function
 
+	' Help > Register in frmStart's menu.
+	Function OpenRegister() As form1
+		MenuItemOf(FreshStart().Menu, "Register").PerformClick()
+		Return OpenedForm(Of form1)()
+	End Function
+
 	Sub CloseAll()
 		Dim open_forms As New List(Of Form)
 		For Each f As Form In Application.OpenForms

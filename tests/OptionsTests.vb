@@ -4,9 +4,7 @@ Imports System.Data
 Public Class OptionsTests
 	' File > Options in form1's own menu, as a user reaches it after Help > Register.
 	Private Function OpenOptions() As frmRegional
-		Dim start As frmStart = FreshStart()
-		MenuItemOf(start.Menu, "Register").PerformClick()
-		OpenedForm(Of form1)().MenuItem4.PerformClick()
+		OpenRegister().MenuItem4.PerformClick()
 		Return OpenedForm(Of frmRegional)()
 	End Function
 

@@ -2,12 +2,6 @@ Option Strict Off
 Imports System.IO
 
 Public Class RegisterTests
-	Private Function OpenRegister() As form1
-		Dim start As frmStart = FreshStart()
-		MenuItemOf(start.Menu, "Register").PerformClick()
-		Return OpenedForm(Of form1)()
-	End Function
-
 	<Fact>
 	Sub Register_RefusesBlankNameAndWrongKeys()
 		Dim register As form1 = OpenRegister()
