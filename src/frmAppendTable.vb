@@ -22,10 +22,8 @@ Friend Class frmAppendTable
 	Private Sub cmbReports_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbReports.SelectedIndexChanged
 		txtTable.Text = cmbReports.Text
 		fields.Rows.Clear()
-		For Each record As SelSt In ReportRecords(cmbReports.Text)
-			If (record.SelType = "Header" Or record.SelType = "Detail" Or record.SelType = "Footer") Then
-				fields.Rows.Add(Trim(record.selLabel), "VARCHAR(" & record.SelLen & ")")
-			End If
+		For Each record As SelSt In ReportFields(cmbReports.Text)
+			fields.Rows.Add(Trim(record.selLabel), "VARCHAR(" & record.SelLen & ")")
 		Next
 	End Sub
 	Private Sub cmdCreate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCreate.Click

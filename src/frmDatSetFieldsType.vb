@@ -1,11 +1,10 @@
 Option Strict Off
 Option Explicit On
 Imports System.Data
-Imports System.IO
 ' The type of each field of a report in the DataSet that Crystal Reports gets (see Create_DataSet).
 Friend Class frmDatSetFieldsType
 	Inherits System.Windows.Forms.Form
-	Private types As New DataSet("FieldsTypes")
+	Private types As DataSet
 	Private fields As New DataTable("Fields")
 	Public Sub New()
 		MyBase.New()
@@ -14,8 +13,7 @@ Friend Class frmDatSetFieldsType
 	End Sub
 	Private Sub frmDatSetFieldsType_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		Try
-			If File.Exists(FieldsTypesPath()) Then types.ReadXml(FieldsTypesPath())
-			If types.Tables.Count = 0 Then types.Tables.Add("FieldType").Columns.AddRange(New DataColumn() {New DataColumn("Report"), New DataColumn("Field"), New DataColumn("FieldType")})
+			types = ReadFieldsTypes()
 			fields.Columns.Add("Field").ReadOnly = True
 			fields.Columns.Add("FieldType")
 			grdFields.DataSource = fields
@@ -27,11 +25,8 @@ Friend Class frmDatSetFieldsType
 	' Lists the chosen report's fields with their saved types.
 	Private Sub cmbReports_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbReports.SelectedIndexChanged
 		fields.Rows.Clear()
-		For Each record As SelSt In ReportRecords(cmbReports.Text)
-			If (record.SelType = "Header" Or record.SelType = "Detail" Or record.SelType = "Footer") Then
-				Dim saved() As DataRow = types.Tables(0).Select("Report = '" & Replace(cmbReports.Text, "'", "''") & "' AND Field = '" & Replace(Trim(record.selLabel), "'", "''") & "'")
-				fields.Rows.Add(Trim(record.selLabel), If(saved.Length > 0, saved(0)("FieldType"), "String"))
-			End If
+		For Each record As SelSt In ReportFields(cmbReports.Text)
+			fields.Rows.Add(Trim(record.selLabel), SavedFieldType(types, cmbReports.Text, Trim(record.selLabel)))
 		Next
 	End Sub
 	Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click

@@ -155,6 +155,10 @@ Module modMain
 		Next
 		Return block
 	End Function
+	' The field records (Header, Detail, Footer) of the report named label.
+	Public Function ReportFields(ByVal label As String) As List(Of SelSt)
+		Return ReportRecords(label).FindAll(Function(r) r.SelType = "Header" Or r.SelType = "Detail" Or r.SelType = "Footer")
+	End Function
 	' The labels of the reports of the settings file.
 	Public Function ReportLabels() As List(Of String)
 		ReportLabels = New List(Of String)
@@ -409,20 +413,25 @@ Module modMain
 	Public Function FieldsTypesPath() As String
 		Return RootDirectory & "\SetFiles\DataSetFieldsTypes.xml"
 	End Function
+	Public Function ReadFieldsTypes() As DataSet
+		ReadFieldsTypes = New DataSet("FieldsTypes")
+		If File.Exists(FieldsTypesPath()) Then ReadFieldsTypes.ReadXml(FieldsTypesPath())
+		If ReadFieldsTypes.Tables.Count = 0 Then ReadFieldsTypes.Tables.Add("FieldType").Columns.AddRange(New DataColumn() {New DataColumn("Report"), New DataColumn("Field"), New DataColumn("FieldType")})
+	End Function
+	' The type saved for a report's field, String where none is.
+	Public Function SavedFieldType(ByVal types As DataSet, ByVal report As String, ByVal field As String) As String
+		Dim saved() As DataRow = types.Tables(0).Select("Report = '" & Replace(report, "'", "''") & "' AND Field = '" & Replace(field, "'", "''") & "'")
+		Return If(saved.Length > 0, saved(0)("FieldType"), "String")
+	End Function
 	' Reads the report's XML into the DataSet for Crystal Reports, each column of the type saved
 	' for it (String where none is).
 	Public Sub Create_DataSet()
 		Dim raw As New DataSet
 		raw.ReadXml(XMLFileOutput)
-		Dim types As New DataSet
-		If File.Exists(FieldsTypesPath()) Then types.ReadXml(FieldsTypesPath())
+		Dim types As DataSet = ReadFieldsTypes()
 		CrystalData = raw.Clone()
 		For Each column As DataColumn In CrystalData.Tables("Report_Row").Columns
-			If types.Tables.Count > 0 Then
-				For Each saved As DataRow In types.Tables(0).Select("Report = '" & Replace(ReportName(), "'", "''") & "' AND Field = '" & Replace(column.ColumnName, "'", "''") & "'")
-					column.DataType = Type.GetType("System." & saved("FieldType"))
-				Next
-			End If
+			column.DataType = Type.GetType("System." & SavedFieldType(types, ReportName(), column.ColumnName))
 		Next
 		For Each row As DataRow In raw.Tables("Report_Row").Rows
 			Dim typed As DataRow = CrystalData.Tables("Report_Row").NewRow()
