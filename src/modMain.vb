@@ -55,6 +55,7 @@ Module modMain
 		For Each sub_folder As String In New String() {"SetFiles", "InputFiles", "XMLOutput", "Log", "Bin"}
 			Directory.CreateDirectory(RootDirectory & "\" & sub_folder)
 		Next
+		File.AppendAllText(FileSettings, "") ' an empty settings file on a fresh install
 	End Sub
 	' Shifts each character code by 13.
 	Public Function Encript(ByVal text As String) As String
@@ -88,6 +89,7 @@ Module modMain
 			Dim lists As New DataSet
 			lists.ReadXml(XML_ListOfValues)
 			For Each row As DataRow In lists.Tables(0).Rows
+				If IsDBNull(row("ListName")) OrElse IsDBNull(row("ListValue")) Then Continue For
 				If Trim(row("ListName")) = Trim(list_name) Then
 					ReDim Preserve ListOfValues(UBound(ListOfValues) + 1)
 					ListOfValues(UBound(ListOfValues)) = row("ListValue")

@@ -67,6 +67,7 @@ Public Class ConversionTests
 		MenuItemOf(start.Menu, "List of Values").PerformClick()
 		Dim lists As frmListValues = OpenedForm(Of frmListValues)()
 		Dim values As DataTable = lists.grdValues.DataSource
+		values.Rows.Add()
 		values.Rows.Add("Parts", "Widget")
 		values.Rows.Add("Parts", "Bolt  ")
 		values.Rows.Add("Other", "Gadget")

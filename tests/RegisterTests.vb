@@ -34,6 +34,7 @@ Public Class RegisterTests
 		register.txtEmail.Text = "ann@lee.example"
 		register.cmdRegFile.PerformClick()
 		Dim written As String = File.ReadAllText(RootDirectory & "\SetFiles\Register_FS_Integration.txt")
+		Assert.Matches("^[0-9]{13,14}$", register.txtProdID.Text)
 		Assert.Contains("Product ID:      " & register.txtProdID.Text, written)
 		Assert.Contains("Company:         Lee Freight", written)
 		Assert.Contains("City:            Springvale", written)

@@ -17,9 +17,11 @@ Public Class SettingsTests
 		Return Answering(Sub() settings.cmdAdd.PerformClick())
 	End Function
 
+	' A fresh program folder: no settings file until the program starts.
 	Private Function OpenWithoutSettings(ByVal report_path As String) As frmStart
-		Dim start As frmStart = FreshStart()
+		SetPaths()
 		File.Delete(FileSettings)
+		Dim start As frmStart = FreshStart()
 		SelectReport(start, report_path)
 		Return start
 	End Function
@@ -28,6 +30,7 @@ Public Class SettingsTests
 	Sub NewSettings_ThenReopen_ListsAndConvertsTheReport()
 		Dim start As frmStart = OpenWithoutSettings(WriteReport())
 		Assert.Equal(0, start.cmbTitles.Items.Count)
+		Assert.True(MenuItemOf(start.Menu, "New Text Report Settings").Enabled)
 		MenuItemOf(start.Menu, "New Text Report Settings").PerformClick()
 		Dim settings As frmSettings = frmSettings.DefInstance
 		AddRecord(settings, 1, 1, 17, "Title", "Sales")
@@ -74,7 +77,7 @@ Public Class SettingsTests
 		Assert.Equal({"Please add the DetailPivot first"}, AddRecord(settings, 4, 1, 10, "Detail", "Item").ToArray())
 		AddRecord(settings, 2, 1, 9, "HeaderPivot")
 		Assert.Equal({"Please add the Title first"}, Answering(Sub() settings.cmdSave.PerformClick()).ToArray())
-		Assert.False(File.Exists(FileSettings))
+		Assert.Equal("", File.ReadAllText(FileSettings))
 	End Sub
 
 	' Delimited file settings made in their form, then the file reopened.
