@@ -40,9 +40,8 @@ Partial Public Class frmRegional
 
             'save date separator, if valid
             If Len(txtDate.Text) = 1 And (txtDate.Text = "/" Or txtDate.Text = ":" Or txtDate.Text = "." Or txtDate.Text = "_") Then
-                ' Accepts "/", ":", "." or "_". The "," that Load puts in this box when the
-                ' registry is empty is not among them, so saving it unchanged shows the rejection
-                ' message.
+                ' Accepts "/", ":", "." or "_"; Load puts "/" in this box when the registry is
+                ' empty.
                 SaveSetting("Dorvitia Stream", "Startup", "DateSep", txtDate.Text)
             Else
                 MsgBox("Date Separator value not accepted")
@@ -203,7 +202,7 @@ Partial Public Class frmRegional
     End Sub
 
     ''' <summary>
-    ''' Starts from "." and "," and replaces each box only when the registry holds a non-empty
+    ''' Starts from "." and "/" and replaces each box only when the registry holds a non-empty
     ''' value, so a missing key keeps the current box text.
     ''' </summary>
     Private Sub frmRegional_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -211,7 +210,7 @@ Partial Public Class frmRegional
         Dim sGetSet As String
         Try
             txtDecimal.Text = "."
-            txtDate.Text = ","
+            txtDate.Text = "/"
 
             'get decimal separator or use dot
             sGetSet = GetSetting("Dorvitia Stream", "Startup", "DecimalSep", "")

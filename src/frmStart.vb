@@ -638,8 +638,8 @@ Friend Class frmStart
 			End If
 
 			lblComment.Text = ""
-			CommonDialog1.ShowDialog()
 			CommonDialog1.InitialDirectory = RootDirectory
+			CommonDialog1.ShowDialog()
 			filex = CommonDialog1.FileName
 			CopyFile = filex
 
@@ -952,6 +952,7 @@ Friend Class frmStart
 			End If
 			lblComment.Visible = False
 		Catch ex As Exception
+			FileClose(6, 8)
 		End Try
 		Try
 			If UBound(fTitles) > 0 Then
@@ -1245,6 +1246,9 @@ Friend Class frmStart
 			XMLBrowser = False
 			CSV_XMLBrowser = False
 		Catch ex As Exception
+			fWaitEx.Close()
+			XMLBrowser = False
+			CSV_XMLBrowser = False
 			MessageBox.Show(ex.ToString)
 		End Try
 
@@ -1272,6 +1276,9 @@ Friend Class frmStart
 			CSV_HTMLBrowser = False
 			HTMLBrowser = False
 		Catch ex As Exception
+			fWaitEx.Close()
+			CSV_HTMLBrowser = False
+			HTMLBrowser = False
 			MessageBox.Show(ex.ToString)
 		End Try
 	End Sub
@@ -1308,6 +1315,10 @@ Friend Class frmStart
 			CSV_XMLBrowser = False
 			XMLBrowser = False
 		Catch ex As Exception
+			fWaitEx.Close()
+			CSV_XMLBrowser = False
+			XMLBrowser = False
+			MessageBox.Show(ex.ToString)
 
 		End Try
 
@@ -1342,6 +1353,7 @@ Friend Class frmStart
 			End If
 			fWaitEx.Close()
 		Catch ex As Exception
+			fWaitEx.Close()
 			MessageBox.Show(ex.ToString)
 		End Try
 
@@ -1376,6 +1388,7 @@ Friend Class frmStart
 			End If
 			fWaitEx.Close()
 		Catch ex As Exception
+			fWaitEx.Close()
 			MessageBox.Show(ex.ToString)
 		End Try
 
@@ -1407,6 +1420,7 @@ Friend Class frmStart
 			End If
 			fWaitEx.Close()
 		Catch ex As Exception
+			fWaitEx.Close()
 			MessageBox.Show(ex.ToString)
 		End Try
 

@@ -34,4 +34,18 @@ Public Class OptionsTests
 		Assert.Equal({"Decimal Separator value not accepted", "The options have been saved"}, said.ToArray())
 		Assert.Equal(".", GetSetting("Dorvitia Stream", "Startup", "DecimalSep", ""))
 	End Sub
+
+	<Fact>
+	Sub Options_WithNoDateSeparatorStored_SavesUnchanged()
+		Dim register As form1 = OpenRegister()
+		DeleteSetting("Dorvitia Stream", "Startup", "DateSep")
+		register.MenuItem4.PerformClick()
+		Dim options As frmRegional = OpenedForm(Of frmRegional)()
+		Dim said = Answering(Sub() options.btnSave.PerformClick())
+		Assert.Equal({"The options have been saved"}, said.ToArray())
+		Assert.Equal("/", GetSetting("Dorvitia Stream", "Startup", "DateSep", ""))
+		Dim parameters As New DataSet
+		parameters.ReadXml(FSI_Parameters)
+		Assert.Equal("/", parameters.Tables("Parameters").Rows(0)("Date_Separator"))
+	End Sub
 End Class
