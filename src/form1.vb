@@ -93,10 +93,9 @@ Public Class form1
     End Sub
 
     Private Sub MenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem9.Click
-        Dim NotePad As Object
         Dim ex As Exception
         Try
-            NotePad = Shell("NOTEPAD.EXE " & LogFilePath, AppWinStyle.NormalFocus)
+            Shell("NOTEPAD.EXE " & LogFilePath, AppWinStyle.NormalFocus)
         Catch ex
             MessageBox.Show(ex.ToString)
         End Try

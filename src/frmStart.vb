@@ -32,7 +32,7 @@ Friend Class frmStart
 	Dim mGenerateBatch As New MenuItem("&Generate Batch")
 	Dim mCreateHTMLInterface As New MenuItem("Create &HTML Interface")
 	Dim mDatabaseConnection As New MenuItem("&Database Connection")
-	Dim mChangeFieldsTypes As New MenuItem("Create &Append Table")
+	Dim mCreateAppendTable As New MenuItem("Create &Append Table")
 	Dim mChangeDatSetTypes As New MenuItem("Change Dataset &Fields Types ")
 	Dim mChangeTableTypes As New MenuItem("Change Table Fields Types - &Append Table ")
 	Dim menuItem3 As New MenuItem("&Help")
@@ -152,7 +152,7 @@ Friend Class frmStart
 		mGenerateBatch.Enabled = True
 		mCreateHTMLInterface.Enabled = True
 		mDatabaseConnection.Enabled = True
-		mChangeFieldsTypes.Enabled = True
+		mCreateAppendTable.Enabled = True
 		cmdXMLOutput.Enabled = False
 		cmdHTML.Enabled = False
 		cmdXMLandXSLT.Enabled = False
@@ -179,7 +179,7 @@ Friend Class frmStart
 			mGenerateBatch.Enabled = False
 			mCreateHTMLInterface.Enabled = False
 			mDatabaseConnection.Enabled = False
-			mChangeFieldsTypes.Enabled = False
+			mCreateAppendTable.Enabled = False
 		Else
 			ReDim Certif_List(0)
 			Try
@@ -223,7 +223,7 @@ Friend Class frmStart
 		menuItem2.MenuItems.Add(mGenerateBatch)
 		menuItem2.MenuItems.Add(mCreateHTMLInterface)
 		menuItem2.MenuItems.Add(mDatabaseConnection)
-		menuItem2.MenuItems.Add(mChangeFieldsTypes)
+		menuItem2.MenuItems.Add(mCreateAppendTable)
 		menuItem2.MenuItems.Add(mChangeDatSetTypes)
 		menuItem2.MenuItems.Add(mChangeTableTypes)
 		menuItem3.MenuItems.Add(mhelp)
@@ -242,7 +242,7 @@ Friend Class frmStart
 		AddHandler mGenerateBatch.Click, AddressOf Me.mGenerateBatch_Click
 		AddHandler mCreateHTMLInterface.Click, AddressOf Me.mCreateHTMLInterface_Click
 		AddHandler mDatabaseConnection.Click, AddressOf Me.mDatabaseConnection_Click
-		AddHandler mChangeFieldsTypes.Click, AddressOf Me.mChangeFieldsTypes_Click
+		AddHandler mCreateAppendTable.Click, AddressOf Me.mCreateAppendTable_Click
 		AddHandler mChangeDatSetTypes.Click, AddressOf Me.mChangeDatSetTypes_Click
 		AddHandler mChangeTableTypes.Click, AddressOf Me.mChangeTableTypes_Click
 		AddHandler mhelp.Click, AddressOf Me.mhelp_Click
@@ -308,7 +308,7 @@ Friend Class frmStart
 			MessageBox.Show(ex.ToString)
 		End Try
 	End Sub
-	Private Sub mChangeFieldsTypes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub mCreateAppendTable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		Try
 			Dim aappTable As New frmAppendTable
 			aappTable.Show()
@@ -372,12 +372,12 @@ Friend Class frmStart
 		End Try
 	End Sub    'mNewSettings_Click
 	Private Sub mImportSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-		Dim fCvsSettings As New frmImport
-		fCvsSettings.Show()
+		Dim fImportSettings As New frmImport
+		fImportSettings.Show()
 
 	End Sub
 	Private Sub mCsvSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-		Dim fCvsSettings As New frmCsvSettings
+		Dim fCsvSettings As New frmCsvSettings
 		ReDim ST(0)
 		ReDim STY(0)
 		Try
@@ -390,11 +390,11 @@ Friend Class frmStart
 			cmdExcelCr.Enabled = False
 			cmdWord.Enabled = False
 			STPosition = 0
-			fCvsSettings.Show()
+			fCsvSettings.Show()
 		Catch ex As Exception
 		End Try
 
-	End Sub    'mcvsSettings_Click
+	End Sub    'mCsvSettings_Click
 	Private Sub mChangeList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		Dim fListApp As New frmListValues
 
@@ -680,7 +680,7 @@ Friend Class frmStart
 			FileClose(7)
 
 			If IfUnixVar = False Then
-				ReadUnix(CStr(filex))
+				ReadUnix(filex)
 			Else
 				ExtendFile(filex)
 			End If
@@ -1211,8 +1211,7 @@ Friend Class frmStart
 	End Sub
 	Private Sub cmdViewTextFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdViewTextFile.Click
 		Try
-			Dim c As Object
-			c = Shell("NOTEPAD.EXE " & ChrW(34) & filex & ChrW(34), AppWinStyle.NormalFocus, False)
+			Shell("NOTEPAD.EXE " & ChrW(34) & filex & ChrW(34), AppWinStyle.NormalFocus, False)
 		Catch ex As Exception
 		End Try
 	End Sub
@@ -1285,9 +1284,8 @@ Friend Class frmStart
 	Private Sub cmdHTML_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdHTML.Leave
 		HTMLBrowser = False
 	End Sub
-	Private Sub cmdXMLOutput_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdXMLOutput.Click
+	Private Sub cmdXMLOutput_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdXMLOutput.Click
 		Dim fWaitEx As New frmWait
-		Dim fWaitEx2 As New frmWait
 
 		Try
 			fWaitEx.Show()
@@ -1325,8 +1323,6 @@ Friend Class frmStart
 
 	End Sub
 	Private Sub cmdPDF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPDF.Click
-		Dim fileName As String = "ffff"
-		Dim fi As New System.IO.FileInfo(fileName)
 		Dim fWaitEx As New frmWait
 		Try
 			fWaitEx.Show()
@@ -1340,12 +1336,11 @@ Friend Class frmStart
 					Dim PDFFileName As String
 					PDFFilePath = GetSetting("Dorvitia Stream", "Startup", "AdobePath", "")
 					PDFFileName = Dir(PDFFilePath)
-					Dim X As Object
 
 					If PDFFileName = "AcroRd32.exe" Then
 						PDFFilePath = ChrW(34) & PDFFilePath & ChrW(34)
 						Dim PDFFilePath2 As String = ChrW(34) & PDFFileOutput & ChrW(34)
-						X = Shell(PDFFilePath & " " & PDFFilePath2, AppWinStyle.NormalFocus, False)
+						Shell(PDFFilePath & " " & PDFFilePath2, AppWinStyle.NormalFocus, False)
 					End If
 				End If
 			Else
@@ -1360,8 +1355,6 @@ Friend Class frmStart
 
 	End Sub
 	Private Sub cmdExcelCr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExcelCr.Click
-		Dim fileName As String = "ffff"
-		Dim fi As New System.IO.FileInfo(fileName)
 		Dim fWaitEx As New frmWait
 		Try
 			fWaitEx.Show()
@@ -1375,12 +1368,11 @@ Friend Class frmStart
 					Dim ExcelFileName As String
 					ExcelFilePath = GetSetting("Dorvitia Stream", "Startup", "ExcelPath", "")
 					ExcelFileName = Dir(ExcelFilePath)
-					Dim X As Object
 
 					If ExcelFileName = "EXCEL.EXE" Then
 						ExcelFilePath = ChrW(34) & ExcelFilePath & ChrW(34)
 						Dim ExcelFilePath2 As String = ChrW(34) & ExcelCrFileOutput & ChrW(34)
-						X = Shell(ExcelFilePath & " " & ExcelFilePath2, AppWinStyle.NormalFocus, False)
+						Shell(ExcelFilePath & " " & ExcelFilePath2, AppWinStyle.NormalFocus, False)
 					End If
 				End If
 			Else
@@ -1403,16 +1395,15 @@ Friend Class frmStart
 
 				Create_Crystal("WordCr")
 				If OpenCrystalOutput = True Then
-					Dim ExcelFilePath As String
-					Dim ExcelFileName As String
-					ExcelFilePath = GetSetting("Dorvitia Stream", "Startup", "WordPath", "")
-					ExcelFileName = Dir(ExcelFilePath)
-					Dim X As Object
+					Dim WordFilePath As String
+					Dim WordFileName As String
+					WordFilePath = GetSetting("Dorvitia Stream", "Startup", "WordPath", "")
+					WordFileName = Dir(WordFilePath)
 
-					If ExcelFileName = "WINWORD.EXE" Then
-						ExcelFilePath = ChrW(34) & ExcelFilePath & ChrW(34)
-						Dim ExcelFilePath2 As String = ChrW(34) & WordFileOutput & ChrW(34)
-						X = Shell(ExcelFilePath & " " & ExcelFilePath2, AppWinStyle.NormalFocus, False)
+					If WordFileName = "WINWORD.EXE" Then
+						WordFilePath = ChrW(34) & WordFilePath & ChrW(34)
+						Dim WordFilePath2 As String = ChrW(34) & WordFileOutput & ChrW(34)
+						Shell(WordFilePath & " " & WordFilePath2, AppWinStyle.NormalFocus, False)
 					End If
 				End If
 			Else
@@ -1429,7 +1420,6 @@ Friend Class frmStart
 	Private Sub cmdProcess_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdProcess.Click
 		Dim fWaitEx As New frmWait
 		Try
-			Dim ExcelFileStart As Integer
 			Dim filePath As String
 			Dim RandomFilex As Integer
 			fWaitEx.Show()
@@ -1455,7 +1445,7 @@ Friend Class frmStart
 					If fileName = "EXCEL.EXE" Then
 						filePath = ChrW(34) & filePath & ChrW(34)
 						Dim filePath2 As String = ChrW(34) & RootDirectory & "\InputFiles\CSV" & CStr(RandomFilex) & "_" & Trim(CsvFile) & ChrW(34)
-						ExcelFileStart = Shell(filePath & " " & filePath2, AppWinStyle.NormalFocus, False)
+						Shell(filePath & " " & filePath2, AppWinStyle.NormalFocus, False)
 					End If
 
 				End If
